@@ -1,4 +1,4 @@
-Imports RenleTro.Logger
+Imports NorthernApex.Logger
 Imports GardeNix.Lanleria
 Imports System.IO
 Imports System.Xml.Serialization

@@ -2,7 +2,7 @@ Imports System.Xml
 Imports System.Xml.Serialization
 Imports System.IO
 Imports GardeNix
-Imports RenleTro.Logger
+Imports NorthernApex.Logger
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
