@@ -231,11 +231,8 @@ Partial Public Class frmMain
                         tmpData = Nothing
                         If ReaderConnS002.C240ReadBlock(i, Data240) Then
                             For j As Integer = 0 To 3
+                                ' BitConverter's byte order, the same as frmWriteTags writes.
                                 tmpData = BitConverter.GetBytes(Data240(j))
-                                ' BitConverter follows machine byte order. On a little-endian
-                                ' machine the reverse puts the most significant byte of each word
-                                ' first.
-                                Array.Reverse(tmpData)
                                 Array.Copy(tmpData, 0, Data, blocknum, tmpData.Length)
                                 blocknum = blocknum + 8
                             Next

@@ -96,16 +96,16 @@ Public Class frmWriteTags
         ISOTag = New ProfileDataISO(TagData)
     End Sub
     ''' <summary>
-    ''' Each block is 32 bytes, made of four 8-byte pages. For example, block 2 page 3 starts at
-    ''' 2*32 + 3*8 = 88 and copies bytes 88 to 95. Reaching block 3 page 3 needs TagData to hold at
-    ''' least 128 bytes, and out-of-range reads come back as a wrapped exception.
+    ''' Each block is 32 bytes, made of four 8-byte pages, and block 1 starts at byte 0. For example,
+    ''' block 2 page 3 starts at (2-1)*32 + 3*8 = 56 and copies bytes 56 to 63. Reaching block 4 page 3
+    ''' needs TagData to hold 128 bytes, and out-of-range reads come back as a wrapped exception.
     ''' </summary>
     Private Function GetPage(ByVal BlockNumber As Integer, ByVal PageNumber As Integer) As Byte()
         Dim successful As Boolean
         Dim ArrayLocation As Integer
         Dim PageData(7) As Byte
         Try
-            ArrayLocation = (BlockNumber * 32) + (PageNumber * 8)
+            ArrayLocation = ((BlockNumber - 1) * 32) + (PageNumber * 8)
             Array.Copy(TagData, ArrayLocation, PageData, 0, 8)
             Return PageData
         Catch ex As Exception
@@ -146,8 +146,8 @@ Public Class frmWriteTags
                             End If
                         Next
                     Next
-                    ' ReadData runs a fresh inventory and always returns 64 bytes, so this check
-                    ' only passes when TagData is also 64 bytes long.
+                    ' ReadData runs a fresh inventory and returns the tag's 128 bytes, blocks 1 to 4,
+                    ' for comparison with TagData.
                     ReadAgain = ReadData(False)
 
                     If Not ReadAgain Is Nothing Then
@@ -443,12 +443,13 @@ Public Class frmWriteTags
                     Case TagTypeEnum.Two40
                         Select Case ReaderType
                             Case ReaderTypeEnum.DP120
+                                ReDim tData(127)
                                 For i = 1 To 4
                                     PageData = Nothing
                                     If ReaderConnS002.C240ReadBlock(CByte(i), UIDList) Then
                                         For j = 0 To 3
                                             PageData = BitConverter.GetBytes(UIDList(j))
-                                            Array.Copy(PageData, tData, PageData.Length)
+                                            Array.Copy(PageData, 0, tData, (i - 1) * 32 + j * 8, PageData.Length)
                                         Next
                                     Else
                                         Throw New Exception("Error reading Block " & i.ToString)

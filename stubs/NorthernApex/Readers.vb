@@ -39,11 +39,11 @@ Namespace RFID.TagSys
             Return mConnected
         End Function
 
-        ''' <summary>Adds the UID of each tag in the field; True when the reader answered.</summary>
+        ''' <summary>Adds the UID of each tag in the field; False when no tag answers.</summary>
         Public Function ISOInventory(ByVal UIDs As List(Of ULong)) As Boolean
-            If Not mConnected Then Return False
-            Dim Tag As SimulatedTag = SimulatedTag.Load()
-            If Tag IsNot Nothing Then UIDs.Add(Tag.Uid)
+            Dim Tag As SimulatedTag = TagInField()
+            If Tag Is Nothing Then Return False
+            UIDs.Add(Tag.Uid)
             Return True
         End Function
 
