@@ -31,6 +31,7 @@ Public Module SimTag
             .ReaderType = ReaderType
             .ComPort = "Com3"
             .BaudRate = 115200
+            .LastCount = 0
             .Save()
         End With
         Lanleria.Globals.ConnectCount = 0

@@ -12,7 +12,6 @@ Public Class DialogDriver
     Public ReadOnly Messages As New List(Of String)
     Public OtherForm As Action(Of Form)
     Private ReadOnly Answers As Queue(Of String)
-    Private ReadOnly Started As DateTime = Now
     Private WithEvents Tmr As New Timer With {.Interval = 100}
 
     Public Sub New(ByVal ParamArray Answers() As String)
@@ -20,25 +19,36 @@ Public Class DialogDriver
         Tmr.Start()
     End Sub
 
+    ''' <summary>Queues the replies for the next dialogs.</summary>
+    Public Sub Answer(ByVal ParamArray Replies() As String)
+        For Each Reply As String In Replies
+            Answers.Enqueue(Reply)
+        Next
+    End Sub
+
     Private Sub Tmr_Tick(sender As Object, e As EventArgs) Handles Tmr.Tick
         For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList
             If Not Dialog.Modal Then Continue For
-            If (Now - Started).TotalSeconds > 60 Then Messages.Add("(timed out) " & Dialog.Text) : Dialog.Close() : Continue For
             Dim Text As FieldInfo = Dialog.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If Text IsNot Nothing Then
                 Messages.Add(CStr(Text.GetValue(Dialog)))
                 Dim Reply As String = If(Answers.Count > 0, Answers.Dequeue, "OK")
                 Dim Button As Button = Buttons(Dialog).FirstOrDefault(Function(b) b.Text.Replace("&", "") = Reply)
-                If Button IsNot Nothing Then Button.PerformClick() Else Dialog.Close()
+                If Button IsNot Nothing Then Click(Button) Else Dialog.Close()
             ElseIf Dialog.GetType.FullName.StartsWith("System.Windows.Forms.CommonDialog") Then
-                Buttons(Dialog).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                Click(Buttons(Dialog).First(Function(b) b.Text = "Open" OrElse b.Text = "Save"))
             ElseIf Dialog.GetType Is GetType(Form) AndAlso Dialog.Controls.OfType(Of TextBox).Count = 1 Then
                 Dialog.Controls.OfType(Of TextBox).First.Text = If(Answers.Count > 0, Answers.Dequeue, "")
-                Buttons(Dialog).First(Function(b) b.Text = "OK").PerformClick()
+                Click(Buttons(Dialog).First(Function(b) b.Text = "OK"))
             ElseIf OtherForm IsNot Nothing Then
                 OtherForm(Dialog)
             End If
         Next
+    End Sub
+
+    ''' <summary>Clicks once this tick is over, so a dialog that the click opens gets answered too.</summary>
+    Private Shared Sub Click(ByVal Button As Button)
+        Button.BeginInvoke(New MethodInvoker(AddressOf Button.PerformClick))
     End Sub
 
     Private Shared Function Buttons(ByVal Dialog As Form) As IEnumerable(Of Button)
@@ -77,3 +87,13 @@ Public Class LineListener
     End Sub
 
 End Class
+
+Public Module Clicks
+
+    ''' <summary>Clicks a link label as the user does.</summary>
+    Public Sub ClickLink(ByVal Link As LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance) _
+            .Invoke(Link, {New LinkLabelLinkClickedEventArgs(Link.Links(0))})
+    End Sub
+
+End Module

@@ -155,6 +155,7 @@ Partial Public Class frmMain
             pd.IPL11 = CByte(txtIPL11_240.Text)
 
             pd.MaxStep = CByte(txtMaxStep_240.Text)
+            pd.MaxWatts = CByte(txtMaxWatts_240.Text)
             pd.SleepTime = CByte(txtSleepTime_240.Text)
             pd.MaxDT = CByte(txtMxDT_240.Text)
             pd.PulseDelay = CByte(txtPulseDelay_240.Text)

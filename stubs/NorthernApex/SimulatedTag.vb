@@ -18,6 +18,8 @@ Namespace RFID
         Private Shared LastRandom As Integer = -1
         Private Shared Unlocked As Boolean
         Private Shared ReadOnly Rng As New Random
+        ' The readers are used from the UI thread and from background workers at once.
+        Private Shared ReadOnly FileLock As New Object
 
         Private Shared ReadOnly Property FileName As String
             Get
@@ -31,7 +33,10 @@ Namespace RFID
                 EndSession()
                 Return Nothing
             End If
-            Dim Lines() As String = File.ReadAllLines(FileName)
+            Dim Lines() As String
+            SyncLock FileLock
+                Lines = File.ReadAllLines(FileName)
+            End SyncLock
             Dim Tag As New SimulatedTag
             Tag.Uid = Convert.ToUInt64(Lines(0).Trim, 16)
             Dim Hex As String = If(Lines.Length > 1, Lines(1).Trim, "")
@@ -51,7 +56,10 @@ Namespace RFID
         Public Sub Save()
             Dim Lines As New List(Of String) From {Uid.ToString("X16"), BitConverter.ToString(Memory).Replace("-", "")}
             If Password IsNot Nothing Then Lines.Add("PW=" & Password)
-            File.WriteAllLines(FileName, Lines)
+            SyncLock FileLock
+                File.WriteAllLines(FileName & ".new", Lines)
+                File.Replace(FileName & ".new", FileName, Nothing)
+            End SyncLock
         End Sub
 
         ''' <summary>The field goes off or the tag leaves it: the tag forgets its session.</summary>
