@@ -94,6 +94,19 @@ Public Class LanleriaMenuTests
     End Sub
 
     <Fact>
+    Public Sub LoadProfile_OfANonProfileFileIsLoggedAsAnErrorInTheLogFile()
+        Dim Log As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "NorthernApex.log")
+        File.Delete(Log)
+        File.WriteAllText(ProfileFile, "not a profile")
+        Main.OFD.FileName = ProfileFile
+        Main.LoadProfileToolStripMenuItem.PerformClick()
+        Assert.Single(Driver.Messages)
+        Dim Lines() As String = File.ReadAllLines(Log)
+        Assert.Contains(Lines, Function(l) l.Contains("Error loading ISO profile:"))
+        Assert.DoesNotContain(Lines, Function(l) l.Contains("[Info"))
+    End Sub
+
+    <Fact>
     Public Sub Setup_SavesPortNumberAsComPortAndRefusesEmptyEntry()
         Driver.Answer("3", "")
         Main.SetupToolStripMenuItem.PerformClick()
