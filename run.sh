@@ -10,7 +10,7 @@ export MONO_IOMAP=all
 export DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
 
 install_packages() {
-  local packages="mono-complete libgdiplus xvfb xauth xdotool mariadb-server unixodbc odbc-mariadb"
+  local packages="mono-complete libgdiplus xvfb xdotool mariadb-server unixodbc odbc-mariadb"
   if ! dpkg -s $packages >/dev/null 2>&1; then
     apt-get update -q
     DEBIAN_FRONTEND=noninteractive apt-get install -y -q $packages
@@ -21,9 +21,18 @@ build() {
   dotnet build Lanleria.slnx -c Release -v q -nologo
 }
 
-# Runs a program on the display, or under Xvfb where there is none.
+# Runs a program on the display, or on an Xvfb of its own where there is none.
 on_display() {
-  if [ -n "${DISPLAY:-}" ]; then "$@"; else xvfb-run -a -s "-screen 0 1280x1024x24" "$@"; fi
+  if [ -n "${DISPLAY:-}" ]; then "$@"; return; fi
+  local n=90 status=0
+  while [ -e "/tmp/.X$n-lock" ] || [ -e "/tmp/.X11-unix/X$n" ]; do n=$((n + 1)); done
+  Xvfb ":$n" -screen 0 1280x1024x24 -nolisten tcp >"/tmp/xvfb-$n.log" 2>&1 &
+  local xvfb=$!
+  for _ in $(seq 100); do [ -e "/tmp/.X11-unix/X$n" ] && break; sleep 0.1; done
+  DISPLAY=":$n" "$@" || status=$?
+  kill "$xvfb" 2>/dev/null || true
+  wait "$xvfb" 2>/dev/null || true
+  return "$status"
 }
 
 start_mariadb() {
