@@ -10,7 +10,7 @@ export MONO_IOMAP=all
 export DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
 
 install_packages() {
-  local packages="mono-complete libgdiplus xvfb xdotool mariadb-server unixodbc odbc-mariadb"
+  local packages="iproute2 mono-complete libgdiplus xvfb xdotool mariadb-server unixodbc odbc-mariadb"
   if ! dpkg -s $packages >/dev/null 2>&1; then
     apt-get update -q
     DEBIAN_FRONTEND=noninteractive apt-get install -y -q $packages
@@ -46,14 +46,19 @@ start_mariadb() {
     GRANT ALL ON gardenix_test.* TO 'gardenix'@'localhost';"
 }
 
+# The tests run in a network namespace of their own, so that every connection they make, and
+# StatusSnoop's listener on "this machine's addresses", stays on its loopback; MariaDB is
+# reached through its socket file.
 run_tests() {
-  start_mariadb
+  ip link set lo up
   local port=${SQLSERVER_STANDIN_PORT:-14330}
-  mono stubs/SqlServerStandIn/bin/Release/net48/SqlServerStandIn.exe "$port" >/tmp/sqlserver-standin.log 2>&1 &
+  local mariadb="Driver={MariaDB Unicode};Server=localhost;Socket=/run/mysqld/mysqld.sock;"
+  MARIADB_ODBC=$mariadb mono stubs/SqlServerStandIn/bin/Release/net48/SqlServerStandIn.exe "$port" >/tmp/sqlserver-standin.log 2>&1 &
   local standin=$!
+  for _ in $(seq 100); do grep -q listening /tmp/sqlserver-standin.log 2>/dev/null && break; sleep 0.1; done
   trap "kill $standin 2>/dev/null || true" EXIT
   export GARDENIX_SQLSERVER="Server=127.0.0.1,$port;Database=gardenix_test;User Id=gardenix;Password=gardenix-test"
-  export GARDENIX_ODBC="Driver={MariaDB Unicode};Server=localhost;Database=gardenix_test;User=gardenix;Password=gardenix-test;"
+  export GARDENIX_ODBC="${mariadb}Database=gardenix_test;User=gardenix;Password=gardenix-test;"
   # Saved settings of the program under test go to a home of their own.
   HOME=$(mktemp -d)
   export HOME
@@ -71,7 +76,8 @@ run_tests() {
 command=${1:-}
 [ $# -gt 0 ] && shift
 case "$command" in
-  test) install_packages; build; run_tests ;;
+  test) install_packages; build; start_mariadb; unshare --net bash "$here/run.sh" tests-in-namespace ;;
+  tests-in-namespace) run_tests ;;
   lanleria)
     install_packages; build
     # The simulated reader: a tag file (see README.md) and the port it answers on (unset: any).
