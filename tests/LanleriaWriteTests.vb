@@ -81,7 +81,6 @@ Public Class LanleriaWriteTests
         Main.tcMain.SelectedTab = Main.tp240
         Assert.True(DialogDriver.Pump(3, Function() Main.lblBadTags.Text = "1"), "a blank tag checks bad: " & Main.lblBadTags.Text & String.Join(" | ", Driver.Messages))
         Assert.Equal("0000000000240001", Main.txtTagID_240.Text)
-        Dim Fields As ProfileData_240 = Reference240()
         Main.txtDeltaT_240.Text = "150" : Main.txtMaxWatts_240.Text = "250" : Main.txtCT1_240.Text = "2100"
         For Each Box As TextBox In {Main.txtIPL1_240, Main.txtIPL2_240, Main.txtIPL3_240, Main.txtIPL4_240, Main.txtipl5_240}
             Box.Text = "15"
@@ -89,7 +88,6 @@ Public Class LanleriaWriteTests
         Main.txtIPL6_240.Text = "4" : Main.txtMaxStep_240.Text = "6" : Main.txtSleepTime_240.Text = "120" : Main.txtMxDT_240.Text = "21"
         Main.txtJoulesPerStep_240.Text = "12000" : Main.txtCT2_240.Text = "800" : Main.txtCT3_240.Text = "500"
         Main.txtCT4_240.Text = "330" : Main.txtCT5_240.Text = "160" : Main.txtDateYear_240.Text = "26" : Main.txtTimeSec_240.Text = "59"
-        Main.txtTagID_240.Text = "0"
         RunWriteWindow(Sub() Main.btnWriteTag_240.PerformClick(), Function(w) w.tsslTagWritten.Text = "1 Tags Written",
                        Sub(w) Assert.Equal("Found Tag 0000000000240001", w.tsslMessage.Text))
         Assert.Equal(26, New ProfileData_240(SimTag.Memory).DateYear)
