@@ -118,8 +118,11 @@ Public Class LanleriaWriteTests
     Public Sub Two40Tab_CountsAreRebuiltFromTheLogAndEachTagCountsOnce()
         File.WriteAllLines(TagLog, {"00000000000000A1, GOOD, x, pc", "00000000000000A2, BAD, x, pc", "00000000000000A1, GOOD, x, pc", "00000000000000A3, GOOD, x, pc"})
         Dim Good() As Byte = Reference240.Bytes
-        SimTag.Place("00000000000000A3", Good)
         Main = OpenMain(Driver)
+        Driver.Answer("No")
+        Main.btnWriteTag_ISO.PerformClick()
+        Assert.Equal({"There is no profile loaded, do you want to continue?"}, Driver.Messages)
+        SimTag.Place("00000000000000A3", Good)
         Main.tcMain.SelectedTab = Main.tp240
         Assert.Equal("2", Main.lblGoodTags.Text)
         Assert.Equal("1", Main.lblBadTags.Text)

@@ -205,6 +205,8 @@ Partial Public Class frmMain
             ' The user sees only the short message, while the log gets the full error text.
             MsgBox(ex.Message)
             AppLogger.LogMsgUncond(LogLevel.Error, "Error encountered:  {0}", Utilities.getFullErrorMessage(ex))
+        Finally
+            tmrMain.Enabled = True
         End Try
     End Sub
 
