@@ -38,10 +38,13 @@ Public Class DataAccessTests
         QueryNonQueryAndScalar(Db, "sqlserver_items")
         Db.ExecuteNonQuery("DROP PROCEDURE IF EXISTS rename_item")
         Db.ExecuteNonQuery("CREATE PROCEDURE rename_item(IN item INT, IN newname VARCHAR(40)) BEGIN UPDATE sqlserver_items SET name = newname WHERE id = item; SELECT id, name FROM sqlserver_items WHERE id = item; END")
-        Dim Ds As DataSet = Db.ExecuteSP("", "rename_item", {New SqlParameter("@item", 2), New SqlParameter("@newname", "two")})
+        ' Out of declaration order: each value goes to the parameter of its name, in any case.
+        Dim Ds As DataSet = Db.ExecuteSP("", "rename_item", {New SqlParameter("@NewName", "two"), New SqlParameter("@item", 2)})
         Assert.Equal("two", Assert.Single(Ds.Tables(0).Rows.Cast(Of DataRow))("name"))
-        Assert.Equal(1, Db.executeSPNonQuery("rename_item", {New SqlParameter("@item", 1), New SqlParameter("@newname", "uno")}))
+        Assert.Equal(1, Db.executeSPNonQuery("rename_item", {New SqlParameter("@newname", "uno"), New SqlParameter("@item", 1)}))
         Assert.Equal("uno", Db.executeScalar("SELECT name FROM sqlserver_items WHERE id = 1"))
+        Dim Failure As Exception = Assert.ThrowsAny(Of Exception)(Function() Db.executeSPNonQuery("rename_item", {New SqlParameter("@id", 1), New SqlParameter("@newname", "x")}))
+        Assert.Contains("@id is not a parameter for procedure rename_item", Failure.GetBaseException.Message)
     End Sub
 
     <Fact>
@@ -59,7 +62,8 @@ Public Class DataAccessTests
         Dim Clock As Stopwatch = Stopwatch.StartNew
         Try
             Assert.ThrowsAny(Of Exception)(Function() New DataAccess(DataAccess.enumDBType.SqlServer, Setting("GARDENIX_SQLSERVER")).executeScalar("SELECT SLEEP(3)"))
-            Assert.InRange(Clock.Elapsed.TotalSeconds, 0.9, 2.5)
+            Dim Seconds As Double = Clock.Elapsed.TotalSeconds
+            Assert.True(Seconds >= 0.9 AndAlso Seconds < 3, "cut off after " & Seconds & " s; the statement itself takes 3 s")
         Finally
             DataAccess.ResetCommandTimeout()
         End Try

@@ -156,7 +156,7 @@ Public Class TdsSession
     Private Function RunProcedure(ByVal Message() As Byte) As Byte()
         Dim Reader As New RpcReader(Message)
         Dim Name As String = Reader.ProcedureName()
-        Dim Values As List(Of Object)
+        Dim Values As List(Of KeyValuePair(Of String, Object))
         Try
             Values = Reader.Parameters()
         Catch ex As NotSupportedException
@@ -165,12 +165,37 @@ Public Class TdsSession
         If Name Is Nothing Then
             Return New TokenWriter().ErrorToken(2812, 16, "Only stored procedures called by name are supported.").Done(DoneError, 0, 0).ToArray
         End If
+        ' A named value goes to the place of its name in the procedure; an unnamed one keeps its place.
+        Dim Places As Dictionary(Of String, Integer) = If(Values.Any(Function(v) v.Key <> ""), DeclaredPlaces(Name), New Dictionary(Of String, Integer))
+        Dim Ordered As New List(Of KeyValuePair(Of Integer, Object))
+        For i As Integer = 0 To Values.Count - 1
+            Dim Place As Integer = i + 1
+            If Values(i).Key <> "" AndAlso Places.Count > 0 AndAlso Not Places.TryGetValue(Values(i).Key, Place) Then
+                Return New TokenWriter().ErrorToken(8145, 16, String.Format("@{0} is not a parameter for procedure {1}.", Values(i).Key, Name)).Done(DoneError, 0, 0).ToArray
+            End If
+            Ordered.Add(New KeyValuePair(Of Integer, Object)(Place, Values(i).Value))
+        Next
         Using Command As New OdbcCommand(String.Format("{{CALL {0}({1})}}", Name, String.Join(", ", Values.Select(Function(v) "?"))), Database)
-            For Each Value As Object In Values
-                Command.Parameters.AddWithValue("@p" & Command.Parameters.Count, Value)
+            For Each Value As KeyValuePair(Of Integer, Object) In Ordered.OrderBy(Function(v) v.Key)
+                Command.Parameters.AddWithValue("@p" & Command.Parameters.Count, Value.Value)
             Next
             Return Execute(Command, True, True)
         End Using
+    End Function
+
+    ''' <summary>Each parameter of the procedure in this database by name (any case), with its place from 1.</summary>
+    Private Function DeclaredPlaces(ByVal Procedure As String) As Dictionary(Of String, Integer)
+        Dim Places As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
+        Using Command As New OdbcCommand("SELECT PARAMETER_NAME, ORDINAL_POSITION FROM information_schema.PARAMETERS " &
+                                         "WHERE SPECIFIC_SCHEMA = DATABASE() AND SPECIFIC_NAME = ? AND ROUTINE_TYPE = 'PROCEDURE'", Database)
+            Command.Parameters.AddWithValue("@name", Procedure)
+            Using Reader As OdbcDataReader = Command.ExecuteReader()
+                While Reader.Read()
+                    Places(Reader.GetString(0)) = Convert.ToInt32(Reader.GetValue(1))
+                End While
+            End Using
+        End Using
+        Return Places
     End Function
 
     ''' <summary>

@@ -208,7 +208,7 @@ Public Class TdsColumn
 
 End Class
 
-''' <summary>Reads an RPC request: the procedure's name and its parameter values in order.</summary>
+''' <summary>Reads an RPC request: the procedure's name and its parameters in order, each as name (without @, or "") and value.</summary>
 Public Class RpcReader
 
     Private ReadOnly R As BinaryReader
@@ -231,12 +231,12 @@ Public Class RpcReader
         Return Name
     End Function
 
-    Public Function Parameters() As List(Of Object)
-        Dim Values As New List(Of Object)
+    Public Function Parameters() As List(Of KeyValuePair(Of String, Object))
+        Dim Values As New List(Of KeyValuePair(Of String, Object))
         While R.BaseStream.Position < R.BaseStream.Length
-            R.ReadBytes(R.ReadByte() * 2)
+            Dim Name As String = Encoding.Unicode.GetString(R.ReadBytes(R.ReadByte() * 2)).TrimStart("@"c)
             R.ReadByte()
-            Values.Add(ReadValue(R.ReadByte()))
+            Values.Add(New KeyValuePair(Of String, Object)(Name, ReadValue(R.ReadByte())))
         End While
         Return Values
     End Function
