@@ -36,6 +36,8 @@ Public Module SimTag
         End With
         Lanleria.Globals.ConnectCount = 0
         Dim Main As New Lanleria.frmMain
+        ' frmMain doesn't dispose its components, so its timer would go on ticking after the test.
+        AddHandler Main.Disposed, Sub() Main.tmrMain.Dispose()
         Main.Show()
         DialogDriver.Pump(0.2)
         Return Main
