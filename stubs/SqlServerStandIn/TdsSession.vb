@@ -152,7 +152,7 @@ Public Class TdsSession
         End Using
     End Function
 
-    ''' <summary>Runs an RPC request by name as CALL name(?, ...) with its parameters in order.</summary>
+    ''' <summary>Runs an RPC request by name as CALL name(?, ...), each parameter in its place.</summary>
     Private Function RunProcedure(ByVal Message() As Byte) As Byte()
         Dim Reader As New RpcReader(Message)
         Dim Name As String = Reader.ProcedureName()
@@ -166,7 +166,7 @@ Public Class TdsSession
             Return New TokenWriter().ErrorToken(2812, 16, "Only stored procedures called by name are supported.").Done(DoneError, 0, 0).ToArray
         End If
         ' A named value goes to the place of its name in the procedure; an unnamed one keeps its place.
-        Dim Places As Dictionary(Of String, Integer) = If(Values.Any(Function(v) v.Key <> ""), DeclaredPlaces(Name), New Dictionary(Of String, Integer))
+        Dim Places As Dictionary(Of String, Integer) = DeclaredPlaces(Name)
         Dim Ordered As New List(Of KeyValuePair(Of Integer, Object))
         For i As Integer = 0 To Values.Count - 1
             Dim Place As Integer = i + 1
