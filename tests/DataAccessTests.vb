@@ -94,12 +94,20 @@ Public Class DataAccessTests
     End Sub
 
     <Fact>
-    Public Sub SqlServerCe_KeepOpenConstructorOpensTheConnection()
+    Public Sub KeepOpenConstructor_OpensTheCeConnectionAndEachCallClosesItsOwn()
         Dim File_ As String = Path.Combine(Path.GetTempPath, "gardenix-tests-open.sdf")
         Try
             Dim Db As New DataAccess(DataAccess.enumDBType.SQLServerCE, "Data Source=" & File_, True)
             Dim Conn As Object = GetType(DataAccess).GetField("_SQLCEConn", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Db)
             Assert.Equal(ConnectionState.Open, CType(Conn, System.Data.SqlServerCe.SqlCeConnection).State)
+            ' Repeated calls don't pile up open connections on the server.
+            Dim Kept As New DataAccess(DataAccess.enumDBType.SqlServer, Setting("GARDENIX_SQLSERVER"), True)
+            Dim Sessions As Func(Of Integer) = Function() CInt(Kept.executeScalar("SELECT COUNT(*) FROM information_schema.PROCESSLIST WHERE USER = 'gardenix'"))
+            Dim Before As Integer = Sessions()
+            For i As Integer = 1 To 5
+                Sessions()
+            Next
+            Assert.InRange(Sessions(), 1, Before)
         Finally
             Dim Reset As New DataAccess(DataAccess.enumDBType.SQLServerCE, "Data Source=" & File_, False)
         End Try

@@ -57,6 +57,13 @@ Public Class GardeNixUiTests
             Assert.Equal(Stopped, CInt(Frame.GetValue(Spinner)))
             Spinner.Reset()
             Assert.Equal(0, CInt(Frame.GetValue(Spinner)))
+            ' Started again at once after a stop, it keeps turning.
+            Spinner.StartAndShow()
+            Spinner.Stop()
+            Spinner.StartAndShow()
+            DialogDriver.Pump(0.3)
+            Seen.Clear()
+            Assert.True(DialogDriver.Pump(3, Function() Seen.Add(CInt(Frame.GetValue(Spinner))) AndAlso Seen.Count = 8))
             Spinner.StartAndShow()
             Spinner.StopAndHide()
             Assert.False(Spinner.Visible)

@@ -66,11 +66,15 @@ Public Class LanleriaIsoTests
         Assert.Equal("7", Main.txtCOB_ISO.Text)
         Assert.Equal("12000", Main.txtJoulesPerStep_ISO.Text)
 
-        Main.btnClearField_ISO.PerformClick()
+        ' With another password the read fails, on either reader, and the fields keep their values.
         SimTag.Place("E004010087654321", Profile.Bytes, "11223344")
+        Main.txtCOB_ISO.Text = "5"
         Main.btnReadTagISO.PerformClick()
-        Assert.Equal("0", Main.txtCOB_ISO.Text)
-        Assert.Equal("0", Main.txtJoulesPerStep_ISO.Text)
+        Main.P033ToolStripMenuItem.PerformClick()
+        Main.btnReadTagISO.PerformClick()
+        Assert.Equal("5", Main.txtCOB_ISO.Text)
+        Assert.Equal("12000", Main.txtJoulesPerStep_ISO.Text)
+        Assert.Equal({"Error reading the tag's blocks", "Error reading the tag's blocks"}, Driver.Messages)
     End Sub
 
     <Fact>

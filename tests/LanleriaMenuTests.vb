@@ -48,6 +48,22 @@ Public Class LanleriaMenuTests
         Assert.Equal("500", Main.txtCoolTime3_ISO.Text)
         Assert.Equal("11", Main.txtIPL4_ISO.Text)
         Assert.Empty(Driver.Messages)
+
+        ' Cancelled dialogs load and save nothing; a field that doesn't convert leaves the saved
+        ' file as it was.
+        Main.txtCOB_ISO.Text = "9"
+        Driver.Answer("Cancel")
+        Main.LoadProfileToolStripMenuItem.PerformClick()
+        Assert.Equal("9", Main.txtCOB_ISO.Text)
+        Driver.Answer("Cancel")
+        Main.SaveProfileToolStripMenuItem.PerformClick()
+        Main.txtCOB_ISO.Text = "x"
+        Main.SaveProfileToolStripMenuItem.PerformClick()
+        Using r As New StreamReader(ProfileFile)
+            Assert.Equal(7, CType(New XmlSerializer(GetType(ProfileDataISO)).Deserialize(r), ProfileDataISO).COB)
+        End Using
+        Assert.Equal("You must select a file", Driver.Messages(1))
+        Assert.StartsWith("Conversion from string ""x""", Driver.Messages.Last)
     End Sub
 
     <Fact>
@@ -67,6 +83,9 @@ Public Class LanleriaMenuTests
         Assert.Equal("150", Main.txtDeltaT_240.Text)
         Assert.Equal("250", Main.txtMaxWatts_240.Text)
         Assert.Equal("330", Main.txtCT4_240.Text)
+        Assert.Equal(ProfileFile, Main.txtProfile_240.Text)
+        Main.btnClearField_240.PerformClick()
+        Assert.Equal("", Main.txtProfile_240.Text)
         Assert.Empty(Driver.Messages)
     End Sub
 
@@ -118,16 +137,40 @@ Public Class LanleriaMenuTests
 
     <Fact>
     Public Sub ReaderType_IsSavedAndReconnects()
-        Main.P033ToolStripMenuItem.PerformClick()
-        Assert.True(Main.P033ToolStripMenuItem.Checked)
-        Assert.False(Main.DP120ToolStripMenuItem.Checked)
-        Assert.Equal(Globals.ReaderTypeEnum.P033, Globals.ReaderType)
-        Assert.True(Globals.ReaderConnPX.IsConnected)
-        Main.DP120ToolStripMenuItem.PerformClick()
-        Assert.Equal(Globals.ReaderTypeEnum.DP120, Globals.ReaderType)
-        Assert.True(Globals.ReaderConnS002.IsConnected)
-        Lanleria.My.MySettings.Default.Reload()
-        Assert.Equal("DP120", Lanleria.My.MySettings.Default.ReaderType)
+        ' Only Com3 answers, and a port takes one connection at a time.
+        Environment.SetEnvironmentVariable("NORTHERNAPEX_PORT", "Com3")
+        Try
+            For i As Integer = 1 To 3
+                Main.P033ToolStripMenuItem.PerformClick()
+                Assert.True(Globals.ReaderConnPX.IsConnected)
+            Next
+            Assert.True(Main.P033ToolStripMenuItem.Checked)
+            Assert.False(Main.DP120ToolStripMenuItem.Checked)
+            Assert.Equal(Globals.ReaderTypeEnum.P033, Globals.ReaderType)
+            ' Lost after three good connections, the reader still reconnects.
+            Globals.ReaderConnPX.Disconnect()
+            Globals.ConnectReader()
+            Assert.True(Globals.ReaderConnPX.IsConnected)
+            Using Window As New frmWriteTags(New ProfileDataISO, "")
+                ClickLink(Window.llReconnectReader)
+            End Using
+            Assert.True(Globals.ReaderConnPX.IsConnected)
+
+            Main.DP120ToolStripMenuItem.PerformClick()
+            Assert.Equal(Globals.ReaderTypeEnum.DP120, Globals.ReaderType)
+            Assert.True(Globals.ReaderConnS002.IsConnected)
+            Lanleria.My.MySettings.Default.Reload()
+            Assert.Equal("DP120", Lanleria.My.MySettings.Default.ReaderType)
+
+            ' Without a saved port the chosen reader is tried on Com3.
+            Lanleria.My.MySettings.Default.ComPort = ""
+            Main.P033ToolStripMenuItem.PerformClick()
+            Assert.Equal(Globals.ReaderTypeEnum.P033, Globals.ReaderType)
+            Assert.True(Globals.ReaderConnPX.IsConnected)
+            Assert.Empty(Driver.Messages)
+        Finally
+            Environment.SetEnvironmentVariable("NORTHERNAPEX_PORT", Nothing)
+        End Try
     End Sub
 
     <Fact>

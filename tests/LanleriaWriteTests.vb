@@ -109,9 +109,13 @@ Public Class LanleriaWriteTests
         Main.tmrMain.Enabled = False
         Main.btnClearField_240.PerformClick()
         Assert.Equal("0", Main.txtMaxWatts_240.Text)
+        ' A model number with its top bit set reads as the negative number it was written as.
+        Array.Copy(BitConverter.GetBytes(-1), 0, Memory, 68, 4)
+        SimTag.Place("0000000000240001", Memory)
         Main.btnReadTag_240.PerformClick()
         Assert.Equal("250", Main.txtMaxWatts_240.Text)
         Assert.Equal("160", Main.txtCT5_240.Text)
+        Assert.Equal("-1", Main.txtModelNumber_240.Text)
     End Sub
 
     <Fact>

@@ -3,8 +3,8 @@ Imports System.Reflection
 ''' <summary>
 ''' Runs a form's message loop from a test, and answers the modal dialogs the program opens: a
 ''' message box is closed (its text kept) or answered Yes/No, an input box gets the next answer
-''' typed in, a file dialog is accepted with the file name the test set. Other modal windows are
-''' handed to OtherForm on each tick.
+''' typed in, a file dialog is accepted with the file name the test set, or cancelled when the next
+''' answer is "Cancel". Other modal windows are handed to OtherForm on each tick.
 ''' </summary>
 Public Class DialogDriver
     Implements IDisposable
@@ -36,7 +36,9 @@ Public Class DialogDriver
                 Dim Button As Button = Buttons(Dialog).FirstOrDefault(Function(b) b.Text.Replace("&", "") = Reply)
                 If Button IsNot Nothing Then Click(Button) Else Dialog.Close()
             ElseIf Dialog.GetType.FullName.StartsWith("System.Windows.Forms.CommonDialog") Then
-                Click(Buttons(Dialog).First(Function(b) b.Text = "Open" OrElse b.Text = "Save"))
+                Dim Cancel As Boolean = Answers.Count > 0 AndAlso Answers.Peek = "Cancel"
+                If Cancel Then Answers.Dequeue()
+                Click(Buttons(Dialog).First(Function(b) If(Cancel, b.Text = "Cancel", b.Text = "Open" OrElse b.Text = "Save")))
             ElseIf Dialog.GetType Is GetType(Form) AndAlso Dialog.Controls.OfType(Of TextBox).Count = 1 Then
                 Dialog.Controls.OfType(Of TextBox).First.Text = If(Answers.Count > 0, Answers.Dequeue, "")
                 Click(Buttons(Dialog).First(Function(b) b.Text = "OK"))

@@ -37,14 +37,16 @@ Module Globals
 
         Try
 
-            ' Calls return at once after three failed attempts. The DP120 paths and a successful
-            ' scan reset the count to zero.
+            ' Calls return at once after three failed attempts. A reader that answers on the saved
+            ' port and a successful scan reset the count to zero.
             If ConnectCount > 2 Then Return
 
             ConnectCount += 1
 
-            ' Each call replaces both connection objects, so an earlier connection is no longer
-            ' referenced here.
+            ' Each call closes and replaces both connection objects, so the port is free for the new
+            ' connection.
+            If ReaderConnS002 IsNot Nothing AndAlso ReaderConnS002.IsConnected Then ReaderConnS002.Disconnect()
+            If ReaderConnPX IsNot Nothing AndAlso ReaderConnPX.IsConnected Then ReaderConnPX.Disconnect()
             ReaderConnS002 = New RFID.TagSys.S002.S002Comm
             ReaderConnPX = New RFID.TagSys.Px.PxComm
 
@@ -77,13 +79,14 @@ Module Globals
                 Catch ex As Exception
                 End Try
             Else
-                ' This branch does not set ReaderType, so the check below uses its earlier value.
-                ' That is DP120, the enum default, on first use.
+                ' Without a saved port the chosen reader is tried on Com3.
                 Select Case My.Settings.ReaderType
                     Case "DP120"
                         ReaderConnS002.Connect("Com3", 38400)
-                    Case "PX"
+                        ReaderType = ReaderTypeEnum.DP120
+                    Case "P033"
                         ReaderConnPX.Connect("Com3", BaudRate)
+                        ReaderType = ReaderTypeEnum.P033
                         If ReaderConnPX.IsConnected Then
                             If ReaderConnPX.UpdateReaderInfo() Then ReaderConnPX.TurnRFOn()
                         End If
@@ -101,7 +104,7 @@ Module Globals
                     End If
                 Case ReaderTypeEnum.P033
                     If ReaderConnPX.IsConnected Then
-                        If ReaderConnPX.UpdateReaderInfo() Then Exit Sub
+                        If ReaderConnPX.UpdateReaderInfo() Then ConnectCount = 0 : Exit Sub
                     End If
             End Select
 

@@ -3,6 +3,7 @@ Imports System.Xml.Serialization
 ''' <summary>
 ''' Holds the raw tag memory. Derived classes map named fields onto byte offsets in this buffer.
 ''' </summary>
+<Serializable> _
 Public Class baseProfile
 
     Protected mMemory() As Byte
@@ -26,7 +27,7 @@ Public Class baseProfile
         ReDim mMemory(-1)
         Try
             ReDim mMemory(TagData.Length - 1)
-            Array.Copy(TagData, mMemory, mMemory.Length - 1)
+            Array.Copy(TagData, mMemory, mMemory.Length)
 
         Catch ex As Exception
 
@@ -91,7 +92,7 @@ Public Class baseProfile
 
     Public Property IntegerField(ByVal Index As Integer) As Integer
         Get
-            Return BitConverter.ToUInt32(mMemory, Index)
+            Return BitConverter.ToInt32(mMemory, Index)
         End Get
         Set(ByVal value As Integer)
             Array.Copy(BitConverter.GetBytes(value), 0, mMemory, Index, 4)

@@ -200,6 +200,7 @@ Partial Public Class frmMain
 
             ' Modal, so this handler waits until tag writing is finished or cancelled.
             WriteFrm.ShowDialog()
+            WriteFrm.Dispose()
 
         Catch ex As Exception
             ' The user sees only the short message, while the log gets the full error text.

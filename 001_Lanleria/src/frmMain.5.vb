@@ -307,25 +307,26 @@ Partial Public Class frmMain
             Dim SerializerOutISO As XmlSerializer
             Try
                 SFD.Filter = "XML Files(*.xml)|*.xml"
-                SFD.InitialDirectory = Application.ExecutablePath()
-                SFD.ShowDialog()
-                If SFD.FileName = "" Then
+                SFD.InitialDirectory = Application.StartupPath
+                If SFD.ShowDialog() <> DialogResult.OK OrElse SFD.FileName = "" Then
                     MsgBox("You must select a file")
                     Exit Sub
                 End If
-                ' The file is created before the screen values are converted, so a conversion
-                ' error still leaves the file created.
-                x = XmlWriter.Create(SFD.FileName)
                 Try
-                    ' The active tab decides which profile type is written. Any tab other than
-                    ' these two writes nothing to the created file.
+                    ' The active tab decides which profile type is written. The file is created
+                    ' only once the screen values have converted, so a conversion error leaves an
+                    ' existing file as it was. Any other tab writes nothing.
                     Select Case tcMain.SelectedTab.Name
                         Case "tp240"
                             out = CreateProfileFromScreen_240()
+                            If out Is Nothing Then Exit Sub
+                            x = XmlWriter.Create(SFD.FileName)
                             SerializerOut = New XmlSerializer(GetType(ProfileData_240))
                             SerializerOut.Serialize(x, out)
                         Case "tpISO"
                             outISO = CreateProfileFromScreen_ISO()
+                            If outISO Is Nothing Then Exit Sub
+                            x = XmlWriter.Create(SFD.FileName)
                             SerializerOutISO = New XmlSerializer(GetType(ProfileDataISO))
                             SerializerOutISO.Serialize(x, outISO)
 
@@ -336,7 +337,7 @@ Partial Public Class frmMain
                 Finally
                     ' Closing the writer flushes the serialized XML to disk, so this runs whether
                     ' or not serialization succeeded.
-                    x.Close()
+                    If x IsNot Nothing Then x.Close()
                     x = Nothing
                 End Try
             Catch ex As Exception
@@ -359,8 +360,8 @@ Partial Public Class frmMain
         Try
 
             OFD.Filter = "Text Files(*.xml)|*.xml"
-            OFD.InitialDirectory = Application.ExecutablePath()
-            OFD.ShowDialog()
+            OFD.InitialDirectory = Application.StartupPath
+            If OFD.ShowDialog() <> DialogResult.OK Then OFD.FileName = ""
             deSerializer = New XmlSerializer(GetType(ProfileDataISO))
             r = New StreamReader(OFD.FileName)
             ' XmlSerializer throws if the root element does not match ProfileDataISO, so a 240
@@ -385,8 +386,8 @@ Partial Public Class frmMain
         End Try
     End Sub
     ''' <summary>
-    ''' Loads a 240 profile from a user-chosen XML file. Failures are shown and logged, and the
-    ''' fields keep their previous values.
+    ''' Loads a 240 profile from a user-chosen XML file. Failures, and a cancelled dialog, are shown
+    ''' and logged, and the fields keep their previous values.
     ''' </summary>
     Private Sub LoadProfile_240()
         Dim deSerializer As XmlSerializer
@@ -395,8 +396,8 @@ Partial Public Class frmMain
         Try
 
             OFD.Filter = "Text Files(*.xml)|*.xml"
-            OFD.InitialDirectory = Application.ExecutablePath()
-            OFD.ShowDialog()
+            OFD.InitialDirectory = Application.StartupPath
+            If OFD.ShowDialog() <> DialogResult.OK Then OFD.FileName = ""
             deSerializer = New XmlSerializer(GetType(ProfileData_240))
             r = New StreamReader(OFD.FileName)
             in_data = DirectCast(deSerializer.Deserialize(r), ProfileData_240)

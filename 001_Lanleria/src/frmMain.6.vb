@@ -37,7 +37,7 @@ Partial Public Class frmMain
                     Ctrl.Text = "0"
                 End If
             Next
-            txtProfile_ISO.Text = ""
+            txtProfile_240.Text = ""
         Catch ex As Exception
             NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.ERR, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
         End Try
@@ -55,6 +55,7 @@ Partial Public Class frmMain
 
         Dim WriteForm As New frmWriteTags(ProfData, txtProfile_240.Text)
         WriteForm.ShowDialog()
+        WriteForm.Dispose()
     End Sub
 
     Private Sub tcMain_SelectedIndexChanged(sender As Object, e As EventArgs) Handles tcMain.SelectedIndexChanged
@@ -74,11 +75,11 @@ Partial Public Class frmMain
     Private Sub SetupToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SetupToolStripMenuItem.Click
         Dim ComPort As String
         ComPort = InputBox("Enter Com Port")
-        ' The timer is stopped before the setting changes. It is enabled again only after a
-        ' non-empty entry is saved.
+        ' The timer is stopped before the setting changes, and enabled again after the entry is
+        ' saved or refused.
         tmrMain.Enabled = False
 
-        If ComPort = "" Then MsgBox("Please enter a com port") : Exit Sub
+        If ComPort = "" Then MsgBox("Please enter a com port") : tmrMain.Enabled = True : Exit Sub
 
 
         ' An entry of one or two characters is taken as a port number, so "3" becomes "Com3".
@@ -142,6 +143,7 @@ Partial Public Class frmMain
                             ReadSuccess = False
                         End If
                     Next
+                    If ReadSuccess = False Then Throw New Exception("Error reading the tag's blocks")
                 Case TagTypeEnum.Two40
                     Dim blocknum As Integer = 0
                     Data = New Byte(96) {}
@@ -203,6 +205,7 @@ Partial Public Class frmMain
 
                                     If ReaderConnS002.ISOCmdExec(NorthernApex.RFID.TagSys.S002.S002ISO15693RequestType.Addressed, NorthernApex.RFID.NXP.SLI.BuildSetPassword(tagInfo.UID, NorthernApex.RFID.NXP.SLI.PasswordIdentifier.MemoryPW, pw), resp) Then
                                         If NorthernApex.RFID.NXP.SLI.ParseSetPassword(resp, pwdResp) Then
+                                            ReadSuccess = True
                                             For i = 0 To NumberofBlocks - 1
                                                 If ReaderConnS002.ISOReadSingleBlock(TagList.Item(0), i, Databuffer, 4) Then
                                                     Array.Copy(Databuffer, 0, Data, i * 4, 4)
@@ -216,6 +219,8 @@ Partial Public Class frmMain
                             End If
                         End If
                     End If
+                    ' A block that still fails after the password, or a failed unlock, ends the read.
+                    If ReadSuccess = False Then Throw New Exception("Error reading the tag's blocks")
 
                 Case TagTypeEnum.Two40
                     blocknum = 0

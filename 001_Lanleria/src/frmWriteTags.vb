@@ -53,7 +53,7 @@ Public Class frmWriteTags
         ' Add any initialization after the InitializeComponent() call.
         Try
             ReDim TagData(BD.Bytes.Length - 1)
-            Array.Copy(BD.Bytes, TagData, BD.Bytes.Length - 1)
+            Array.Copy(BD.Bytes, TagData, BD.Bytes.Length)
             ProfileName = ProfName
             CurrentTagType = BD.TagType
             Me.Text = "Write ISO 370 Tags"
@@ -72,7 +72,7 @@ Public Class frmWriteTags
         ' Add any initialization after the InitializeComponent() call.
         Try
             ReDim TagData(Prof240.Bytes.Length - 1)
-            Array.Copy(Prof240.Bytes, TagData, Prof240.Bytes.Length - 1)
+            Array.Copy(Prof240.Bytes, TagData, Prof240.Bytes.Length)
             ProfileName = ProfName
             CurrentTagType = Prof240.TagType
             Me.Text = "Write 240 Tags"
@@ -604,9 +604,11 @@ Public Class frmWriteTags
     Private Sub llReconnectReader_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llReconnectReader.LinkClicked
         Select Case ReaderType
             Case ReaderTypeEnum.DP120
+                If ReaderConnS002 IsNot Nothing AndAlso ReaderConnS002.IsConnected Then ReaderConnS002.Disconnect()
                 ReaderConnS002 = New S002Comm
                 ReaderConnS002.Connect(False, 38400)
             Case ReaderTypeEnum.P033
+                If ReaderConnPX IsNot Nothing AndAlso ReaderConnPX.IsConnected Then ReaderConnPX.Disconnect()
                 ReaderConnPX = New NorthernApex.RFID.TagSys.Px.PxComm()
                 ReaderConnPX.Connect(My.Settings.ComPort, 38400)
         End Select

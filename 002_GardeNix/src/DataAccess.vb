@@ -1,7 +1,6 @@
 ''' <summary>
 ''' Runs SQL text, stored procedures and single-value lookups against one of three providers. Each
-''' public call opens its own connection for that call and closes it afterwards, unless the shared
-''' KeepConnectionOpen flag is True.
+''' public call opens its own connection for that call and closes it afterwards.
 ''' </summary>
 Public Class DataAccess
     Public Enum enumDBType
@@ -30,8 +29,8 @@ Public Class DataAccess
     End Sub
     ''' <summary>
     ''' This constructor also sets the Shared KeepConnectionOpen flag, so the last instance built
-    ''' this way decides close behaviour for every instance in the process. Only the CE connection
-    ''' is opened here; the SQL Server and ODBC connections are created but left closed.
+    ''' this way sets it for every instance in the process. Only the CE connection is opened here;
+    ''' the SQL Server and ODBC connections are created but left closed.
     ''' </summary>
     Public Sub New(ByVal DBType As enumDBType, ByVal CS As String, ByVal KeepConnectionOpen As Boolean)
         DataBaseType = enumDBType.SqlServer
@@ -74,7 +73,8 @@ Public Class DataAccess
     ''' </summary>
     Public Shared CommandTimeout As Integer = 30
     ''' <summary>
-    ''' When True, the Close helpers leave each connection they are given open and undisposed.
+    ''' Set by the keep-open constructor. The Close helpers close each call's own connection
+    ''' whatever its value, since no later call would use that connection again.
     ''' </summary>
     Private Shared KeepConnectionOpen As Boolean = False
 #End Region
@@ -840,7 +840,8 @@ Public Class DataAccess
 
                 cmd = New SqlServerCe.SqlCeCommand
                 cmd.CommandType = CommandType.Text
-                cmd.CommandTimeout = CommandTimeout
+                ' SQL Server Compact takes no command timeout but 0.
+                cmd.CommandTimeout = 0
                 cmd.CommandText = sqlStatement
                 cmd.Connection = sqlConn
             Catch ex As Exception
@@ -1220,21 +1221,19 @@ Public Class DataAccess
 
 #Region "Close ODBC Connection"
     ''' <summary>
-    ''' Does nothing while KeepConnectionOpen is True. The parameter is ByVal, so setting it to
-    ''' Nothing leaves the caller's variable unchanged.
+    ''' Closes the connection that a call opened for itself. The parameter is ByVal, so setting it
+    ''' to Nothing leaves the caller's variable unchanged.
     ''' </summary>
     Private Shared Sub CloseODBCConnection(ByVal odbcConnection As System.Data.Odbc.OdbcConnection)
 
         Try
-            If KeepConnectionOpen = False Then
-                ' Closing an already closed connection is skipped; a Nothing argument is
-                ' tolerated.
-                If Not odbcConnection Is Nothing AndAlso Not odbcConnection.State = ConnectionState.Closed Then
-                    odbcConnection.Close()
-                End If
-                If Not odbcConnection Is Nothing Then odbcConnection.Dispose()
-                odbcConnection = Nothing
+            ' Closing an already closed connection is skipped; a Nothing argument is
+            ' tolerated.
+            If Not odbcConnection Is Nothing AndAlso Not odbcConnection.State = ConnectionState.Closed Then
+                odbcConnection.Close()
             End If
+            If Not odbcConnection Is Nothing Then odbcConnection.Dispose()
+            odbcConnection = Nothing
         Catch ex As Exception
             Throw New Exception("Error in " & New StackFrame().GetMethod().Name & "().", ex)
         End Try
@@ -1244,19 +1243,17 @@ Public Class DataAccess
 
 #Region "Close SQL CE Connection"
     ''' <summary>
-    ''' Does nothing while KeepConnectionOpen is True. ByVal, so the caller's variable is not
+    ''' Closes the connection that a call opened for itself. ByVal, so the caller's variable is not
     ''' cleared.
     ''' </summary>
     Private Shared Sub CloseCEConnection(ByVal SqlCeConn As SqlServerCe.SqlCeConnection)
 
         Try
-            If KeepConnectionOpen = False Then
-                If Not SqlCeConn Is Nothing AndAlso Not SqlCeConn.State = ConnectionState.Closed Then
-                    SqlCeConn.Close()
-                End If
-                If Not SqlCeConn Is Nothing Then SqlCeConn.Dispose()
-                SqlCeConn = Nothing
+            If Not SqlCeConn Is Nothing AndAlso Not SqlCeConn.State = ConnectionState.Closed Then
+                SqlCeConn.Close()
             End If
+            If Not SqlCeConn Is Nothing Then SqlCeConn.Dispose()
+            SqlCeConn = Nothing
         Catch ex As Exception
             Throw New Exception("Error in " & New StackFrame().GetMethod().Name & "().", ex)
         End Try
@@ -1266,19 +1263,17 @@ Public Class DataAccess
 
 #Region "Close SQL Connection"
     ''' <summary>
-    ''' Does nothing while KeepConnectionOpen is True. ByRef, so setting it to Nothing also clears
-    ''' the caller's variable.
+    ''' Closes the connection that a call opened for itself. ByRef, so setting it to Nothing also
+    ''' clears the caller's variable.
     ''' </summary>
     Private Shared Sub CloseConnection(ByRef sqlConnection As SqlClient.SqlConnection)
 
         Try
-            If KeepConnectionOpen = False Then
-                If Not sqlConnection Is Nothing AndAlso Not sqlConnection.State = ConnectionState.Closed Then
-                    sqlConnection.Close()
-                End If
-                If Not sqlConnection Is Nothing Then sqlConnection.Dispose()
-                sqlConnection = Nothing
+            If Not sqlConnection Is Nothing AndAlso Not sqlConnection.State = ConnectionState.Closed Then
+                sqlConnection.Close()
             End If
+            If Not sqlConnection Is Nothing Then sqlConnection.Dispose()
+            sqlConnection = Nothing
         Catch ex As Exception
             Throw New Exception("Error in " & New StackFrame().GetMethod().Name & "().", ex)
         End Try

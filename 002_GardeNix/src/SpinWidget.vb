@@ -101,13 +101,17 @@ Public Class SpinWidget
             End If
 
         Finally
-            Try
-                t.Abort()
-            Catch ex As Exception
-            End Try
-            ' Clears t so Start can launch a fresh thread after the loop ends.
-            t = Nothing
-            Me.stopme = False
+            ' After Stop, t may already be a thread that a later Start launched; that one is left
+            ' running.
+            If t Is Thread.CurrentThread Then
+                Try
+                    t.Abort()
+                Catch ex As Exception
+                End Try
+                ' Clears t so Start can launch a fresh thread after the loop ends.
+                t = Nothing
+                Me.stopme = False
+            End If
         End Try
     End Sub
 
@@ -147,7 +151,9 @@ Public Class SpinWidget
 
     Private Sub drawGraphic(ByVal i As Integer)
         Try
-            drawGraphic(Me.CreateGraphics, i)
+            Using Surface As Graphics = Me.CreateGraphics
+                drawGraphic(Surface, i)
+            End Using
 
         Catch ex As Exception
         End Try

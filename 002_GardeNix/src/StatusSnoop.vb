@@ -116,11 +116,12 @@ Public Class StatusSnoop
         Try
             If Not Pairs Is Nothing Then
                 Dim strData As String = Pairs.ToString
-                If Not strData.EndsWith(vbCrLf) Then
+                ' These checks break only into an attached debugger; the data is sent either way.
+                If Not strData.EndsWith(vbCrLf) AndAlso Debugger.IsAttached Then
                     Stop
                 End If
 
-                If strData.IndexOf(")(") > -1 Then
+                If strData.IndexOf(")(") > -1 AndAlso Debugger.IsAttached Then
                     Stop
                 End If
 

@@ -1,6 +1,7 @@
 ' Stand-in for the reader maker's SDK (NorthernApex) and its readers, the DP120 (S002 protocol)
 ' and the P033 (Px protocol), which are devices. Both reach the one simulated tag (SimulatedTag.vb).
 ' A reader answers on the serial port named by NORTHERNAPEX_PORT, or on any port when that is unset.
+' As with a real serial port, one connection at a time holds a port, until it disconnects.
 Imports NorthernApex.RFID.ISO15693
 
 Namespace RFID.TagSys
@@ -9,10 +10,17 @@ Namespace RFID.TagSys
     Public MustInherit Class SimulatedReader
 
         Private mConnected As Boolean
+        Private mPort As String
+        Private Shared ReadOnly HeldPorts As New Dictionary(Of String, SimulatedReader)(StringComparer.OrdinalIgnoreCase)
 
         Public Function Connect(ByVal Port As String, ByVal BaudRate As Integer) As Boolean
+            Disconnect()
             Dim Answering As String = Environment.GetEnvironmentVariable("NORTHERNAPEX_PORT")
-            mConnected = String.IsNullOrEmpty(Answering) OrElse String.Equals(Answering, Port, StringComparison.OrdinalIgnoreCase)
+            SyncLock HeldPorts
+                If HeldPorts.ContainsKey(Port) Then Return False
+                mConnected = String.IsNullOrEmpty(Answering) OrElse String.Equals(Answering, Port, StringComparison.OrdinalIgnoreCase)
+                If mConnected Then mPort = Port : HeldPorts(Port) = Me
+            End SyncLock
             Return mConnected
         End Function
 
@@ -23,6 +31,10 @@ Namespace RFID.TagSys
         End Property
 
         Public Sub Disconnect()
+            SyncLock HeldPorts
+                If mPort IsNot Nothing Then HeldPorts.Remove(mPort)
+            End SyncLock
+            mPort = Nothing
             mConnected = False
         End Sub
 

@@ -61,6 +61,8 @@ Public Class SqlCeCommand
             Return Inner.CommandTimeout
         End Get
         Set(ByVal value As Integer)
+            ' SQL Server Compact has no command timeout: 0 is the only value it takes.
+            If value <> 0 Then Throw New ArgumentException("SqlCeCommand.CommandTimeout takes only 0.")
             Inner.CommandTimeout = value
         End Set
     End Property
