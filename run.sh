@@ -83,7 +83,7 @@ case "$command" in
     # The simulated reader: a tag file (see README.md) and the port it answers on (unset: any).
     export NORTHERNAPEX_TAG=${NORTHERNAPEX_TAG:-/tmp/lanleria-tag.txt}
     export MONO_TRACE_LISTENER=${MONO_TRACE_LISTENER:-Console.Out}
-    cd 001_Lanleria/src/bin/Release/net48 && on_display mono Lanleria.exe ;;
+    cd Lanleria/src/bin/Release/net48 && on_display mono Lanleria.exe ;;
   example)
     install_packages; build
     cd examples/GardeNixExample/bin/Release/net48 && on_display mono GardeNixExample.exe "$@" ;;
