@@ -64,9 +64,9 @@ Module Globals
                             ReaderConnS002.Connect(My.Settings.ComPort, 38400)
                             ReaderType = ReaderTypeEnum.DP120
                             If ReaderConnS002.SetTagType(RFID.TagSys.S002.TagType.ALL) Then
-                                AppLogger.LogMsgUncond(Logger.LogLevel.INFO, "Set reader to find all tags")
+                                AppLogger.LogMsgUncond(Logger.LogLevel.Information, "Set reader to find all tags")
                             Else
-                                AppLogger.LogMsgUncond(Logger.LogLevel.ERR, "Setting reader to read all tags failed")
+                                AppLogger.LogMsgUncond(Logger.LogLevel.Error, "Setting reader to read all tags failed")
                             End If
                         Case "P033"
                             ReaderConnPX.Connect(My.Settings.ComPort, BaudRate)

@@ -78,7 +78,7 @@ Partial Public Class frmMain
 
             ' Written after both loggers are added, so the start message reaches the file and
             ' debug outputs.
-            AppLogger.LogMsgUncond(LogLevel.Info, "Starting: {0} v{1}", My.Application.Info.Title, My.Application.Info.Version)
+            AppLogger.LogMsgUncond(LogLevel.Information, "Starting: {0} v{1}", My.Application.Info.Title, My.Application.Info.Version)
 
             ' Runs after the loggers exist, so anything it logs has a destination.
             ConnectReader()

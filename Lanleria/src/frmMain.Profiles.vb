@@ -64,7 +64,7 @@ Partial Public Class frmMain
             txtSpare3_240.Text = ProfData240.Spare3.ToString
             txtSpare4_240.Text = ProfData240.Spare4.ToString
         Catch ex As Exception
-            AppLogger.LogMsgUncond(LogLevel.ERROR, "Error encountered:  {0}", Utilities.getFullErrorMessage(ex))
+            AppLogger.LogMsgUncond(LogLevel.Error, "Error encountered:  {0}", Utilities.getFullErrorMessage(ex))
         End Try
 
     End Sub
@@ -122,7 +122,7 @@ Partial Public Class frmMain
             txtModel_ISO.Text = PDIso.Model.ToString
         Catch ex As Exception
             MsgBox("Error while loading profile:  " + Utilities.getFullErrorMessage(ex))
-            AppLogger.LogMsgUncond(LogLevel.ERROR, "Error encountered:  {0}", Utilities.getFullErrorMessage(ex))
+            AppLogger.LogMsgUncond(LogLevel.Error, "Error encountered:  {0}", Utilities.getFullErrorMessage(ex))
         End Try
 
     End Sub
@@ -187,7 +187,7 @@ Partial Public Class frmMain
             Return pd
         Catch ex As Exception
             MsgBox(ex.Message)
-            AppLogger.LogMsgUncond(LogLevel.ERROR, "Error encountered:  {0}", Utilities.getFullErrorMessage(ex))
+            AppLogger.LogMsgUncond(LogLevel.Error, "Error encountered:  {0}", Utilities.getFullErrorMessage(ex))
 
         End Try
     End Function
@@ -261,7 +261,7 @@ Partial Public Class frmMain
             Return pd
         Catch ex As Exception
             MsgBox(ex.Message)
-            AppLogger.LogMsgUncond(LogLevel.ERROR, "Error encountered:  {0}", Utilities.getFullErrorMessage(ex))
+            AppLogger.LogMsgUncond(LogLevel.Error, "Error encountered:  {0}", Utilities.getFullErrorMessage(ex))
 
         End Try
 
@@ -292,7 +292,7 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            AppLogger.LogMsgUncond(LogLevel.ERROR, "Error encountered:  {0}", Utilities.getFullErrorMessage(ex))
+            AppLogger.LogMsgUncond(LogLevel.Error, "Error encountered:  {0}", Utilities.getFullErrorMessage(ex))
 
         End Try
 
@@ -342,7 +342,7 @@ Partial Public Class frmMain
                 End Try
             Catch ex As Exception
                 MsgBox(Utilities.getFullErrorMessage(ex))
-                AppLogger.LogMsgUncond(LogLevel.ERROR, "Error encountered:  {0}", Utilities.getFullErrorMessage(ex))
+                AppLogger.LogMsgUncond(LogLevel.Error, "Error encountered:  {0}", Utilities.getFullErrorMessage(ex))
             End Try
         Finally
 
@@ -371,9 +371,9 @@ Partial Public Class frmMain
             ' previous path on screen.
             txtProfile_ISO.Text = OFD.FileName
             PopulateFields_ISO(in_data)
-            AppLogger.LogMsgUncond(LogLevel.INFO, "Loaded profile from {0}", OFD.FileName)
+            AppLogger.LogMsgUncond(LogLevel.Information, "Loaded profile from {0}", OFD.FileName)
         Catch ex As Exception
-            AppLogger.LogMsgUncond(LogLevel.ERROR, "Error loading ISO profile:  {0}", ex.Message)
+            AppLogger.LogMsgUncond(LogLevel.Error, "Error loading ISO profile:  {0}", ex.Message)
             MsgBox(Utilities.getFullErrorMessage(ex))
 
         Finally
@@ -403,12 +403,12 @@ Partial Public Class frmMain
             in_data = DirectCast(deSerializer.Deserialize(r), ProfileData_240)
             txtProfile_240.Text = OFD.FileName
             PopulateFields_240(in_data)
-            AppLogger.LogMsgUncond(LogLevel.INFO, "Loaded profile from {0}", OFD.FileName)
+            AppLogger.LogMsgUncond(LogLevel.Information, "Loaded profile from {0}", OFD.FileName)
         Catch ex As Exception
             ' A file whose root element is not ProfileData_240, such as an ISO profile, makes
             ' Deserialize throw, which is why a wrong tag type is given as the likely cause.
             MsgBox("There was an error opening this Profile.  Most likely cause for this error would be that it is a profile for the wrong type of tag.  " + Chr(13) + Chr(10) + Utilities.getFullErrorMessage(ex))
-            AppLogger.LogMsgUncond(LogLevel.ERROR, "Error Loading 240 Profile:  {0}", ex.Message)
+            AppLogger.LogMsgUncond(LogLevel.Error, "Error Loading 240 Profile:  {0}", ex.Message)
         Finally
             If r IsNot Nothing Then
                 r.Close()

@@ -14,7 +14,7 @@ Partial Public Class frmMain
             Next
             txtProfile_ISO.Text = ""
         Catch ex As Exception
-            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.ERR, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
+            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.Error, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
         End Try
     End Sub
 
@@ -39,7 +39,7 @@ Partial Public Class frmMain
             Next
             txtProfile_240.Text = ""
         Catch ex As Exception
-            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.ERR, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
+            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.Error, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
         End Try
     End Sub
 
@@ -113,7 +113,7 @@ Partial Public Class frmMain
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
-            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.ERR, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
+            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.Error, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
         End Try
     End Sub
 
@@ -152,7 +152,7 @@ Partial Public Class frmMain
             Return Data
         Catch ex As Exception
             MsgBox(ex.Message)
-            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.ERR, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
+            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.Error, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
         End Try
         Return Nothing
 
@@ -251,7 +251,7 @@ Partial Public Class frmMain
             Return Data
         Catch ex As Exception
             MsgBox(ex.Message)
-            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.ERR, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
+            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.Error, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
         End Try
         Return Nothing
     End Function
@@ -315,7 +315,7 @@ Partial Public Class frmMain
             ' Errors go to the status bar rather than a message box, because the timer calls this
             ' on every tick.
             tsslMessage.Text = ex.Message
-            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.ERR, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
+            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.Error, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
         Finally
         End Try
     End Function
@@ -334,7 +334,7 @@ Partial Public Class frmMain
             Call PopulateFields_240(Prof)
         Catch ex As Exception
             MsgBox(ex.Message)
-            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.ERR, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
+            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.Error, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
         End Try
     End Sub
 
@@ -347,7 +347,7 @@ Partial Public Class frmMain
                           CInt(txtCoolTime6_ISO.Text) + CInt(txtCoolTime7_ISO.Text) + CInt(txtCoolTime8_ISO.Text) + CInt(txtCoolTime9_iso.Text) + CInt(txtCoolTime10_ISO.Text)
             txtTotalCoolingTime_iso.Text = CoolingTime
         Catch ex As Exception
-            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.ERR, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
+            NorthernApex.Logger.AppLogger.LogMsgUncond(NorthernApex.Logger.LogLevel.Error, "Error encountered:  {0}", GardeNix.Utilities.getFullErrorMessage(ex))
         End Try
 
     End Sub

@@ -5,15 +5,13 @@ Imports System.IO
 Namespace Logger
 
     ''' <summary>
-    ''' Message levels, lowest first. Info and Information, Error and ERR are the same level.
+    ''' Message levels, lowest first.
     ''' </summary>
     Public Enum LogLevel
         Verbose = 0
-        Info = 1
         Information = 1
         Warning = 2
         [Error] = 3
-        ERR = 3
     End Enum
 
     ''' <summary>
