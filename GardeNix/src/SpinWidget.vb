@@ -137,13 +137,13 @@ Public Class SpinWidget
     End Property
 
 
-    Private Sub ucThreadWidget_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub SpinWidget_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         Try
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub ucThreadWidget_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub SpinWidget_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Try
         Catch ex As Exception
         End Try

@@ -124,7 +124,7 @@ Module Globals
                                     My.Settings.ComPort = sPort
                                     My.Settings.Save()
                                     ConnectCount = 0
-                                    Exit Sub ' added so that we don't coninue to loop
+                                    Exit Sub ' added so that we don't continue to loop
                                 End If
                             Case ReaderTypeEnum.P033
                                 ReaderConnPX.Connect(sPort, BaudRate)
@@ -133,7 +133,7 @@ Module Globals
                                     My.Settings.Save()
                                     ReaderConnPX.TurnRFOn()
                                     ConnectCount = 0
-                                    Exit Sub ' added so that we don't coninue to loop
+                                    Exit Sub ' added so that we don't continue to loop
                                 End If
                         End Select
 

@@ -1,5 +1,5 @@
 Imports System.Security.Cryptography
-Imports System.io
+Imports System.IO
 Imports System.Guid
 Imports Mellelio.BillAcceptor
 Imports Mellelio.BillAcceptor.Dispenser

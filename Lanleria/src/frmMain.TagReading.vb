@@ -119,9 +119,9 @@ Partial Public Class frmMain
 
     Private Function ReadDataPX() As Byte()
         Dim Databuffer(3) As Byte
-        Dim NumberofBlocks As Integer = 16
-        Dim NumberOfByes As Integer = 72
-        Dim Data(NumberOfByes - 1) As Byte
+        Dim NumberOfBlocks As Integer = 16
+        Dim NumberOfBytes As Integer = 72
+        Dim Data(NumberOfBytes - 1) As Byte
         Dim tmpData() As Byte = Nothing
         Dim ErrorCode As Byte = 0
         Dim ReadSuccess As Boolean = True
@@ -136,7 +136,7 @@ Partial Public Class frmMain
                 Case TagTypeEnum.ISO
                     ' 16 blocks of 4 bytes fill the first 64 of the 72 bytes. The last 8 stay
                     ' zero.
-                    For i = 0 To NumberofBlocks - 1
+                    For i = 0 To NumberOfBlocks - 1
                         If ReaderConnPX.ISOReadSingleBlock(TagList.Item(0), i, Databuffer, 4) Then
                             Array.Copy(Databuffer, 0, Data, i * 4, 4)
                         Else
@@ -159,10 +159,10 @@ Partial Public Class frmMain
     End Function
     Private Function ReadDataS002(Optional UsePW As Boolean = False) As Byte()
         Dim Databuffer(3) As Byte
-        Dim NumberofBlocks As Integer = 16
-        Dim NumberOfByes As Integer = 64
+        Dim NumberOfBlocks As Integer = 16
+        Dim NumberOfBytes As Integer = 64
 
-        Dim Data(NumberOfByes - 1) As Byte
+        Dim Data(NumberOfBytes - 1) As Byte
         Dim tmpData() As Byte = Nothing
         Dim blocknum As Integer
         Dim Data240 As ULong() = Nothing
@@ -183,7 +183,7 @@ Partial Public Class frmMain
             Select Case CurrentTagType
                 Case TagTypeEnum.ISO
                     ' 16 blocks of 4 bytes fill all 64 bytes of Data at offset i * 4.
-                    For i = 0 To NumberofBlocks - 1
+                    For i = 0 To NumberOfBlocks - 1
                         If ReaderConnS002.ISOReadSingleBlock(TagList.Item(0), i, Databuffer, 4) Then
                             Array.Copy(Databuffer, 0, Data, i * 4, 4)
                         Else
@@ -206,7 +206,7 @@ Partial Public Class frmMain
                                     If ReaderConnS002.ISOCmdExec(NorthernApex.RFID.TagSys.S002.S002ISO15693RequestType.Addressed, NorthernApex.RFID.NXP.SLI.BuildSetPassword(tagInfo.UID, NorthernApex.RFID.NXP.SLI.PasswordIdentifier.MemoryPW, pw), resp) Then
                                         If NorthernApex.RFID.NXP.SLI.ParseSetPassword(resp, pwdResp) Then
                                             ReadSuccess = True
-                                            For i = 0 To NumberofBlocks - 1
+                                            For i = 0 To NumberOfBlocks - 1
                                                 If ReaderConnS002.ISOReadSingleBlock(TagList.Item(0), i, Databuffer, 4) Then
                                                     Array.Copy(Databuffer, 0, Data, i * 4, 4)
                                                 Else

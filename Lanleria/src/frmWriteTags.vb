@@ -405,11 +405,11 @@ Public Class frmWriteTags
         Dim UnscrambledPW As UInt32 = UnscrambledLanleriaPW
         Dim PWType As Byte = 0
         Dim tData(63) As Byte
-        Dim BlocksInPage As Integer = 16
+        Dim NumberOfBlocks As Integer = 16
         Dim Taginfo As TagInfo = Nothing
         Dim PageData() As Byte
         Dim ReadSucc As Boolean
-        Dim UIDList() As ULong = Nothing
+        Dim Data240() As ULong = Nothing
         Dim addressIndex As UInt16 = 0
         Dim ISOReadResp As ISO15693Response = Nothing
         Dim AFISet As Byte
@@ -426,7 +426,7 @@ Public Class frmWriteTags
                     Case TagTypeEnum.ISO
                         Select Case ReaderType
                             Case ReaderTypeEnum.DP120
-                                For block = 0 To BlocksInPage - 1
+                                For block = 0 To NumberOfBlocks - 1
                                     ' Only the first tag in the list is read. Blocks that fail to
                                     ' read stay zero in tData.
                                     If ReaderConnS002.ISOReadSingleBlock(TagList.Item(0), CByte(block), page, 4) Then
@@ -434,7 +434,7 @@ Public Class frmWriteTags
                                     End If
                                 Next
                             Case ReaderTypeEnum.P033
-                                For block = 0 To BlocksInPage - 1
+                                For block = 0 To NumberOfBlocks - 1
                                     If ReaderConnPX.ISOReadSingleBlock(TagList.Item(0), CByte(block), page, 4) Then
                                         Array.Copy(page, 0, tData, block * 4, 4)
                                     End If
@@ -446,9 +446,9 @@ Public Class frmWriteTags
                                 ReDim tData(127)
                                 For i = 1 To 4
                                     PageData = Nothing
-                                    If ReaderConnS002.C240ReadBlock(CByte(i), UIDList) Then
+                                    If ReaderConnS002.C240ReadBlock(CByte(i), Data240) Then
                                         For j = 0 To 3
-                                            PageData = BitConverter.GetBytes(UIDList(j))
+                                            PageData = BitConverter.GetBytes(Data240(j))
                                             Array.Copy(PageData, 0, tData, (i - 1) * 32 + j * 8, PageData.Length)
                                         Next
                                     Else
