@@ -6,7 +6,6 @@ Imports System.Threading
 Public Class SpinWidget
 
     Dim which As Integer = 0
-    Dim g As Graphics
     Dim ia As System.Drawing.Imaging.ImageAttributes
 
     Dim t As Thread
@@ -126,8 +125,7 @@ Public Class SpinWidget
 
     Public Property Interval() As Integer
         Get
-            Dim tmpInterval As Integer = m_Interval
-            Return tmpInterval
+            Return m_Interval
         End Get
         Set(ByVal Value As Integer)
             ' No range check; the value is read on every frame, so a change applies from the next

@@ -346,7 +346,6 @@ Public Class ProfileDataISO
             ' If a value fails, the times already written stay, and the error is only shown in a
             ' message box.
             Try
-                Dim aCoolingTimes(9) As UInt16
                 Dim i As Integer
                 For i = 1 To 10
                     Me.CoolingTime(i) = value(i - 1)

@@ -113,10 +113,10 @@ Public Class ProfileData_240
     ''' </summary>
     Public Property DeltaT() As Byte
         Get
-            Return Me.ByteField(CType(32, Integer))
+            Return Me.ByteField(32)
         End Get
         Set(ByVal Value As Byte)
-            Me.ByteField(CType(32, Integer)) = Value
+            Me.ByteField(32) = Value
         End Set
     End Property
     ''' <summary>

@@ -236,8 +236,6 @@ Partial Public Class frmMain
     End Function
 
     Private Function GetBytes(ByVal Value As Short) As Byte()
-        Dim myBytes(96) As Byte
-
         Dim enc As System.Text.UTF8Encoding
         enc = New System.Text.UTF8Encoding()
         Dim bytes() As Byte

@@ -95,16 +95,16 @@ Partial Public Class frmMain
 
             ' CoolingTime is used from index 1 to 10, so text box n maps to index n. IPL further
             ' down starts at index 0.
-            txtCoolTime1_ISO.Text = PDIso.CoolingTime(0 + 1).ToString
-            txtCoolTime2_ISO.Text = PDIso.CoolingTime(1 + 1).ToString
-            txtCoolTime3_ISO.Text = PDIso.CoolingTime(2 + 1).ToString
-            txtCoolTime4_ISO.Text = PDIso.CoolingTime(3 + 1).ToString
-            txtCoolTime5_ISO.Text = PDIso.CoolingTime(4 + 1).ToString
-            txtCoolTime6_ISO.Text = PDIso.CoolingTime(5 + 1).ToString
-            txtCoolTime7_ISO.Text = PDIso.CoolingTime(6 + 1).ToString
-            txtCoolTime8_ISO.Text = PDIso.CoolingTime(7 + 1).ToString
-            txtCoolTime9_iso.Text = PDIso.CoolingTime(8 + 1).ToString
-            txtCoolTime10_ISO.Text = PDIso.CoolingTime(9 + 1).ToString
+            txtCoolTime1_ISO.Text = PDIso.CoolingTime(1).ToString
+            txtCoolTime2_ISO.Text = PDIso.CoolingTime(2).ToString
+            txtCoolTime3_ISO.Text = PDIso.CoolingTime(3).ToString
+            txtCoolTime4_ISO.Text = PDIso.CoolingTime(4).ToString
+            txtCoolTime5_ISO.Text = PDIso.CoolingTime(5).ToString
+            txtCoolTime6_ISO.Text = PDIso.CoolingTime(6).ToString
+            txtCoolTime7_ISO.Text = PDIso.CoolingTime(7).ToString
+            txtCoolTime8_ISO.Text = PDIso.CoolingTime(8).ToString
+            txtCoolTime9_iso.Text = PDIso.CoolingTime(9).ToString
+            txtCoolTime10_ISO.Text = PDIso.CoolingTime(10).ToString
             txtSleepTime_ISO.Text = PDIso.SleepTime.ToString
 
             txtPulseDelay_ISO.Text = PDIso.PulseDelay.ToString
@@ -197,7 +197,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Function CreateProfileFromScreen_ISO() As ProfileDataISO
         Dim pd As New ProfileDataISO
-        Dim dperr(8) As Byte
+        Dim TagIDBytes() As Byte
         Dim serialNumArray(7) As Byte
 
         Try
@@ -211,16 +211,16 @@ Partial Public Class frmMain
             pd.TimeMin = CByte(txtTimeMin_ISO.Text)
             pd.TimeSec = CByte(txtTimeSec_ISO.Text)
             pd.LKPS = CByte(txtLKPS_ISO.Text)
-            pd.CoolingTime(0 + 1) = CUShort(txtCoolTime1_ISO.Text)
-            pd.CoolingTime(1 + 1) = CUShort(txtCoolTime2_ISO.Text)
-            pd.CoolingTime(2 + 1) = CUShort(txtCoolTime3_ISO.Text)
-            pd.CoolingTime(3 + 1) = CUShort(txtCoolTime4_ISO.Text)
-            pd.CoolingTime(4 + 1) = CUShort(txtCoolTime5_ISO.Text)
-            pd.CoolingTime(5 + 1) = CUShort(txtCoolTime6_ISO.Text)
-            pd.CoolingTime(6 + 1) = CUShort(txtCoolTime7_ISO.Text)
-            pd.CoolingTime(7 + 1) = CUShort(txtCoolTime8_ISO.Text)
-            pd.CoolingTime(8 + 1) = CUShort(txtCoolTime9_iso.Text)
-            pd.CoolingTime(9 + 1) = CUShort(txtCoolTime10_ISO.Text)
+            pd.CoolingTime(1) = CUShort(txtCoolTime1_ISO.Text)
+            pd.CoolingTime(2) = CUShort(txtCoolTime2_ISO.Text)
+            pd.CoolingTime(3) = CUShort(txtCoolTime3_ISO.Text)
+            pd.CoolingTime(4) = CUShort(txtCoolTime4_ISO.Text)
+            pd.CoolingTime(5) = CUShort(txtCoolTime5_ISO.Text)
+            pd.CoolingTime(6) = CUShort(txtCoolTime6_ISO.Text)
+            pd.CoolingTime(7) = CUShort(txtCoolTime7_ISO.Text)
+            pd.CoolingTime(8) = CUShort(txtCoolTime8_ISO.Text)
+            pd.CoolingTime(9) = CUShort(txtCoolTime9_iso.Text)
+            pd.CoolingTime(10) = CUShort(txtCoolTime10_ISO.Text)
             pd.SleepTime = CByte(txtSleepTime_ISO.Text)
             pd.PulseDelay = txtPulseDelay_ISO.Text
             pd.IPL(0) = CByte(txtIPL0_ISO.Text)
@@ -243,9 +243,9 @@ Partial Public Class frmMain
             pd.Spare45 = CByte(txtSpare45_ISO.Text)
             pd.Spare60 = CByte(txtSpare60_ISO.Text)
             pd.Spare61 = CByte(txtSpare61_ISO.Text)
-            ' This replaces the array declared above, so its length comes from GetBytes for
-            ' CurrentTagID's type. Byte order follows BitConverter.IsLittleEndian.
-            dperr = BitConverter.GetBytes(CurrentTagID)
+            ' Its length comes from GetBytes for CurrentTagID's type. Byte order follows
+            ' BitConverter.IsLittleEndian.
+            TagIDBytes = BitConverter.GetBytes(CurrentTagID)
             ' The checksum input is re-read from the date and time boxes, so it matches the values
             ' just stored in pd. Elements 6 and 7 are never set and stay zero.
             serialNumArray(0) = CByte(txtDateYear_ISO.Text)
@@ -257,7 +257,7 @@ Partial Public Class frmMain
 
             ' Computed last, so a conversion error in any earlier field stops before the checksum
             ' is built.
-            pd.SerialNumberCheckSum = Globals.GetSerialNumberCheckSum(dperr, serialNumArray)
+            pd.SerialNumberCheckSum = Globals.GetSerialNumberCheckSum(TagIDBytes, serialNumArray)
             Return pd
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -407,7 +407,7 @@ Partial Public Class frmMain
         Catch ex As Exception
             ' A file whose root element is not ProfileData_240, such as an ISO profile, makes
             ' Deserialize throw, which is why a wrong tag type is given as the likely cause.
-            MsgBox("There was an error opening this Profile.  Most likely cause for this error would be that it is a profile for the wrong type of tag.  " + Chr(13) + Chr(10) + Utilities.getFullErrorMessage(ex))
+            MsgBox("There was an error opening this Profile.  Most likely cause for this error would be that it is a profile for the wrong type of tag.  " + vbCrLf + Utilities.getFullErrorMessage(ex))
             AppLogger.LogMsgUncond(LogLevel.Error, "Error Loading 240 Profile:  {0}", ex.Message)
         Finally
             If r IsNot Nothing Then

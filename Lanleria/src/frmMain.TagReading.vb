@@ -122,8 +122,6 @@ Partial Public Class frmMain
         Dim NumberOfBlocks As Integer = 16
         Dim NumberOfBytes As Integer = 72
         Dim Data(NumberOfBytes - 1) As Byte
-        Dim tmpData() As Byte = Nothing
-        Dim ErrorCode As Byte = 0
         Dim ReadSuccess As Boolean = True
         Try
             TagList = GetInventory()
@@ -145,9 +143,7 @@ Partial Public Class frmMain
                     Next
                     If ReadSuccess = False Then Throw New Exception("Error reading the tag's blocks")
                 Case TagTypeEnum.Two40
-                    Dim blocknum As Integer = 0
                     Data = New Byte(96) {}
-                    tmpData = Nothing
             End Select
             Return Data
         Catch ex As Exception
@@ -169,7 +165,7 @@ Partial Public Class frmMain
         Dim resp As NorthernApex.RFID.ISO15693.ISO15693Response = Nothing
         Dim tagInfo As NorthernApex.RFID.ISO15693.TagInfo = Nothing
         Dim pwdData As UInt16 = 0
-        Dim pw As UInt32 = Convert.ToUInt32("41966713".PadLeft(8, "0"), 16)
+        Dim pw As UInt32 = Globals.UnscrambledLanleriaPW
         Dim pwdResp As Byte = 0
         Dim ReadSuccess As Boolean = True
         Try

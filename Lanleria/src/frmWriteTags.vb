@@ -101,7 +101,6 @@ Public Class frmWriteTags
     ''' needs TagData to hold 128 bytes, and out-of-range reads come back as a wrapped exception.
     ''' </summary>
     Private Function GetPage(ByVal BlockNumber As Integer, ByVal PageNumber As Integer) As Byte()
-        Dim successful As Boolean
         Dim ArrayLocation As Integer
         Dim PageData(7) As Byte
         Try
@@ -119,7 +118,7 @@ Public Class frmWriteTags
     Private Function WriteTagData_240(ByVal TagID As ULong) As Boolean
         Dim block As Integer = 1
         Dim page As Integer = 0
-        Dim PageData(8) As Byte
+        Dim PageData() As Byte
         Dim ReadAgain() As Byte = Nothing
         Dim compMatch As Boolean
         Try
@@ -133,10 +132,8 @@ Public Class frmWriteTags
                     If Not ReaderConnS002.C240WriteBlockPage(CByte(1), CByte(0), BitConverter.ToUInt64(PageData, 0)) Then
                         Throw New Exception("Error Writing Block 1 page 0")
                     End If
-                    block = 2
                     ' Block 1 writes only page 0, while blocks 2 and 3 write all four pages each.
                     For block = 2 To 3
-                        page = 0
                         For page = 0 To 3
                             PageData = GetPage(block, page)
                             ' BitConverter.ToUInt64 packs the 8 page bytes in the machine's byte
@@ -206,14 +203,7 @@ Public Class frmWriteTags
     ''' </summary>
     Private Function WriteTagData_ISO(ByVal TagID As ULong) As Boolean
         Dim WriteSucc As Boolean = True
-        Dim ReadSucc As Boolean
         Dim AllFinished As Boolean = True
-        Dim ISOReadResp As ISO15693Response = Nothing
-        Dim TagInfo As TagInfo = Nothing
-        Dim addressIndex As UInt16 = 0
-        Dim LanleriaPW As UInt32 = Convert.ToUInt32("0".PadLeft(8, "0"c), 16)
-        Dim UnscrambledPW As UInt32 = UnscrambledLanleriaPW
-        Dim PWType As Byte = 0
         Dim NewDate(8) As Byte
         Try
             PicBox.Image = Nothing
@@ -350,12 +340,6 @@ Public Class frmWriteTags
     ''' </summary>
     Private Function GetInventory() As List(Of ULong)
         Dim TagId As ULong
-        Dim AFISet As Byte
-        Dim addressIndex As UInt16 = 0
-        Dim TagInfo As TagInfo = Nothing
-        Dim ISOReadResp As ISO15693Response = Nothing
-        Dim LanleriaPW As UInt32 = Convert.ToUInt32("00000000".PadLeft(8, "0"c), 16)
-        Dim PWType As Byte = 0
         Try
             Select Case ReaderType
                 Case ReaderTypeEnum.DP120
@@ -401,19 +385,10 @@ Public Class frmWriteTags
     End Function
     Private Function ReadData(ByVal UsePW As Boolean) As Byte()
         Dim page As Byte() = New Byte(3) {}
-        Dim lanleriaPW As UInt32 = Convert.ToUInt32("0".PadLeft(8, "0"c), 16)
-        Dim UnscrambledPW As UInt32 = UnscrambledLanleriaPW
-        Dim PWType As Byte = 0
         Dim tData(63) As Byte
         Dim NumberOfBlocks As Integer = 16
-        Dim Taginfo As TagInfo = Nothing
         Dim PageData() As Byte
-        Dim ReadSucc As Boolean
         Dim Data240() As ULong = Nothing
-        Dim addressIndex As UInt16 = 0
-        Dim ISOReadResp As ISO15693Response = Nothing
-        Dim AFISet As Byte
-        Dim BlockData() As Byte
         Try
 
             ' This overwrites TagList with the return value, so it becomes Nothing when no tag is
